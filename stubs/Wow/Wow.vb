@@ -1,0 +1,15 @@
+' Stand-in for the game client (Wow.exe), which is not on this machine. It is built once with the
+' file version "3, 3, 5, 12340" (WotLK) and once with "4, 0, 6, 13623" (Cataclysm). Started, it prints
+' the first line of the realmlist.wtf it finds under Data beside it, and ends.
+Imports System.IO
+
+Module Wow
+    Sub Main()
+        Dim Data As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
+        If Not Directory.Exists(Data) Then Return
+        For Each Realmlist As String In Directory.GetFiles(Data, "realmlist.wtf", SearchOption.AllDirectories)
+            Console.WriteLine(File.ReadLines(Realmlist).FirstOrDefault())
+            Return
+        Next
+    End Sub
+End Module
