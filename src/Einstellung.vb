@@ -6,6 +6,8 @@ Public Class Einstellung
     ''' Main is shown again on either path.
     ''' </summary>
     Private Sub Form1_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The next window's TextBox2 gets the hint and its handlers again.
+        DefaultTextHandler.Remove(TextBox2)
         CheckList()
         Main.Show()
     End Sub
@@ -13,6 +15,8 @@ Public Class Einstellung
 
 #Region "Set Elements"
     Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        ' Main_Load leaves Auto_Cache as "True" or "False".
+        CheckBox_Cache.Checked = Auto_Cache
         ' Patch_Ver picks which settings list fills the realm box and which path variable is
         ' shown. Any value other than these three leaves the realm box unbound.
         Select Case Patch_Ver
@@ -108,7 +112,8 @@ Public Class Einstellung
             Call RegWrite(Save_Pfad + "\Pfad", WoW_Pfad, "REG_SZ")
             Call RegWrite(Save_Pfad + "\Addon", WoW_Addon_Pfad, "REG_SZ")
             ' CStr of a Boolean stores "True" or "False".
-            Call RegWrite(Save_Pfad + "\Cache", CStr(CheckBox_Cache.Checked), "REG_SZ")
+            Auto_Cache = CStr(CheckBox_Cache.Checked)
+            Call RegWrite(Save_Pfad + "\Cache", Auto_Cache, "REG_SZ")
 
             ' The index is -1 when the box text matches no item. Form1_Load accepts -1 when it
             ' restores it.
@@ -120,10 +125,10 @@ Public Class Einstellung
             Cata_Exe = IO.Path.GetFileName(Cata_Full_Pfad)
             Cata_Pfad = IO.Path.GetDirectoryName(Cata_Full_Pfad)
             Cata_Addon_Pfad = Cata_Pfad + "\Interface\AddOns"
-            Realm_Data = Realm_Combo.Text
+            Cata_Realm_Data = Realm_Combo.Text
             TS3_Data = TS3_Combo.Text
 
-            Call RegWrite(Cata_Save_Pfad + "\Realm_Data", Realm_Data, "REG_SZ")
+            Call RegWrite(Cata_Save_Pfad + "\Realm_Data", Cata_Realm_Data, "REG_SZ")
             Call RegWrite(Cata_Save_Pfad + "\TS3_Data", TS3_Data, "REG_SZ")
             Call RegWrite(Cata_Save_Pfad + "\Full_Pfad", Cata_Full_Pfad, "REG_SZ")
             Call RegWrite(Cata_Save_Pfad + "\EXE", Cata_Exe, "REG_SZ")

@@ -602,8 +602,8 @@ Err_Handler:
             End If
         End If
 
-        If Realm_Data = Reg_Error Then
-            Realm_Data = "logon.realm-two.example:3727"
+        If Cata_Realm_Data = Reg_Error Then
+            Cata_Realm_Data = "logon.realm-two.example:3727"
         End If
         If TS3_Data = Reg_Error Then
             TS3_Data = "ts.realm-two.example:9995"
