@@ -184,11 +184,11 @@ Public Class Program
     End Function
 
     ''' <summary>
-    ''' Answers the settings window's next file dialog as a user would: opens the folder and presses
-    ''' Open on the Wow.exe that the dialog names.
+    ''' Answers the settings window's next file dialog as a user would who types Datei into it and
+    ''' presses Open.
     ''' </summary>
-    Public Shared Sub Choose(ByVal Folder As String)
-        MyProject.Forms.Einstellung.OpenFileDialog1.InitialDirectory = Folder
+    Public Shared Sub Choose(ByVal Datei As String)
+        MyProject.Forms.Einstellung.OpenFileDialog1.FileName = Datei
         Dim Later As New Timer With {.Interval = 300}
         AddHandler Later.Tick, Sub()
                                    For Each Open As Form In Application.OpenForms
