@@ -5,7 +5,9 @@ Imports System.IO
 
 Module Wow
     Sub Main()
-        Dim Data As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
+        ' The launcher names the program with Windows' "\", which Mono keeps in the path it started.
+        Dim Beside As String = Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, Path.DirectorySeparatorChar))
+        Dim Data As String = Path.Combine(Beside, "Data")
         If Not Directory.Exists(Data) Then Return
         For Each Realmlist As String In Directory.GetFiles(Data, "realmlist.wtf", SearchOption.AllDirectories)
             Console.WriteLine(File.ReadLines(Realmlist).FirstOrDefault())
