@@ -74,11 +74,10 @@ Public Class Program
     End Sub
 
     ''' <summary>
-    ''' Starts the program anew, as its next start would: the settings saved on exit are read back,
-    ''' Module1 reads the registry again and Main is shown. Returns the text of the balloon the start
-    ''' left, and closes it.
+    ''' Ends the program's run as its exit would and readies the next: the settings saved on exit are
+    ''' read back and Module1 reads the registry again.
     ''' </summary>
-    Public Shared Function Start() As String
+    Public Shared Sub Restart()
         For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Open.GetType().Name <> "BalloonWindow" Then Open.Close()
         Next
@@ -89,6 +88,14 @@ Public Class Program
         MySettings.Default.Save()
         MySettings.Default.Reload()
         GetType(Module1).TypeInitializer.Invoke(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program anew and shows Main. Returns the text of the balloon the start left, and
+    ''' closes it.
+    ''' </summary>
+    Public Shared Function Start() As String
+        Restart()
         MyProject.Forms.Main.Show()
         Pump()
         Return Balloon()

@@ -9,15 +9,22 @@ Public Class StartTests
     Public Sub Start_WithNoServer_ShowsTheStoredVersionAndTheConnectionError()
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1")
         Settings.GameVer_Index = 2
+        Restart()
 
-        StringAssert.StartsWith("Fehler beim Verbindungsaufbau", Start())
+        ' The program's own start: My.Application shows its main form, which the test reads and closes.
+        Dim Shown As Object() = Nothing
+        Dim Later As New Timer With {.Interval = 300}
+        AddHandler Later.Tick, Sub()
+                                   Later.Stop()
+                                   With Forms.Main
+                                       Shown = {.Visible, Balloon().StartsWith("Fehler beim Verbindungsaufbau"), .ComboBox1.Text, .Button_CATA_Addons.Visible, .Button_Addon.Visible, .Button_TBC_Addons.Visible, .Button_WoWRun.Enabled, .Update_Button.Visible}
+                                       .Close()
+                                   End With
+                               End Sub
+        Later.Start()
+        MyProject.Application.Run({})
 
-        With Forms.Main
-            Assert.That(.ComboBox1.Text, [Is].EqualTo("Cataclysm"))
-            Assert.That(.Button_CATA_Addons.Visible And Not .Button_Addon.Visible And Not .Button_TBC_Addons.Visible)
-            Assert.That(.Button_WoWRun.Enabled, [Is].False)
-            Assert.That(.Update_Button.Visible, [Is].False)
-        End With
+        Assert.That(Shown, [Is].EqualTo({True, True, "Cataclysm", True, False, False, False, False}))
     End Sub
 
     <Test>
