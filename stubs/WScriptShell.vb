@@ -25,9 +25,7 @@ Public Class WScriptShell
 
     Public Sub RegDelete(ByVal Path As String)
         If Path.EndsWith("\") Then
-            Using Key As RegistryKey = Hive(Path)
-                Key.DeleteSubKeyTree(KeyName(Path.TrimEnd("\"c)) & "\" & ValueName(Path.TrimEnd("\"c)))
-            End Using
+            Hive(Path).DeleteSubKeyTree(Path.Substring(Path.IndexOf("\"c) + 1).TrimEnd("\"c))
         Else
             Using Key As RegistryKey = OpenKey(Path, True)
                 Key.DeleteValue(ValueName(Path))
