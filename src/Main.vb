@@ -250,6 +250,11 @@ Public Class Main
     Private Sub BeendenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeendenToolStripMenuItem.Click
         Application.Exit()
     End Sub
+
+    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Under Mono a tray icon left to its finalizer at exit ends the run in a fatal error.
+        NotifyIcon1.Dispose()
+    End Sub
     Sub NotifyIcon1_BalloonTipClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon1.BalloonTipClicked
         Dim Errored As Boolean = False
         If NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error Then

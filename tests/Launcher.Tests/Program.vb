@@ -61,7 +61,8 @@ Public Class Program
     Public Shared Sub Clean()
         Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Renbetra Launcher", False)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Blizzard Entertainment", False)
-        MySettings.Default.Reset()
+        If UserConfig() IsNot Nothing Then File.Delete(UserConfig())
+        MySettings.Default.Reload()
         WebRequest.DefaultWebProxy = Proxy
         If Directory.Exists(Served) Then Directory.Delete(Served, True)
         Serve("Keybinder/LauncherVB/Version.txt", lVersion)
@@ -99,6 +100,29 @@ Public Class Program
         MyProject.Forms.Main.Show()
         Pump()
         Return Balloon()
+    End Function
+
+    ''' <summary>
+    ''' The program's own start through My.Application, which shows its main form; Action then works
+    ''' on that form as the user would, and the start returns once the program's run has ended.
+    ''' </summary>
+    Public Shared Sub Run(ByVal Action As Action)
+        Restart()
+        Dim Later As New Timer With {.Interval = 300}
+        AddHandler Later.Tick, Sub()
+                                   Later.Stop()
+                                   Action()
+                               End Sub
+        Later.Start()
+        MyProject.Application.Run({})
+    End Sub
+
+    ''' <summary>
+    ''' The user.config that My.Settings wrote under the run's HOME, which the next process reads;
+    ''' Nothing before the first save.
+    ''' </summary>
+    Public Shared Function UserConfig() As String
+        Return Directory.GetFiles(Environment.GetEnvironmentVariable("HOME"), "user.config", SearchOption.AllDirectories).SingleOrDefault()
     End Function
 
     ''' <summary>

@@ -64,6 +64,7 @@ Public Class SettingsTests
             Assert.That(Balloon(), [Is].EqualTo("Der Server wurde gespeichert"))
             Assert.That(.Realm_Combo.Items.Cast(Of String), [Is].EqualTo({"logon.new.example"}))
             Assert.That(Settings.Realmlist, Has.Member("logon.new.example"))
+            StringAssert.Contains("<string>logon.new.example</string>", File.ReadAllText(UserConfig()))
             .Realm_Add.PerformClick()
             Assert.That(Balloon(), [Is].EqualTo("Der Server ist schon gespeichert"))
             .TextBox2.Text = "   "
@@ -83,6 +84,7 @@ Public Class SettingsTests
             Assert.That(Balloon(), [Is].EqualTo("Der Server wurde gespeichert"))
             Assert.That(.TS3_Combo.Items.Cast(Of String), [Is].EqualTo({"ts.new.example:9987"}))
             Assert.That(Settings.TS3_Server_List, Has.Member("ts.new.example:9987"))
+            StringAssert.Contains("<string>ts.new.example:9987</string>", File.ReadAllText(UserConfig()))
             .TS3_Add.PerformClick()
             Assert.That(Balloon(), [Is].EqualTo("Der Server ist schon gespeichert"))
             .TextBox2.Text = ""

@@ -9,22 +9,27 @@ Public Class StartTests
     Public Sub Start_WithNoServer_ShowsTheStoredVersionAndTheConnectionError()
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:1")
         Settings.GameVer_Index = 2
-        Restart()
 
-        ' The program's own start: My.Application shows its main form, which the test reads and closes.
         Dim Shown As Object() = Nothing
-        Dim Later As New Timer With {.Interval = 300}
-        AddHandler Later.Tick, Sub()
-                                   Later.Stop()
-                                   With Forms.Main
-                                       Shown = {.Visible, Balloon().StartsWith("Fehler beim Verbindungsaufbau"), .ComboBox1.Text, .Button_CATA_Addons.Visible, .Button_Addon.Visible, .Button_TBC_Addons.Visible, .Button_WoWRun.Enabled, .Update_Button.Visible}
-                                       .Close()
-                                   End With
-                               End Sub
-        Later.Start()
-        MyProject.Application.Run({})
+        Run(Sub()
+                With Forms.Main
+                    Shown = {.Visible, Balloon().StartsWith("Fehler beim Verbindungsaufbau"), .ComboBox1.Text, .Button_CATA_Addons.Visible, .Button_Addon.Visible, .Button_TBC_Addons.Visible, .Button_WoWRun.Enabled, .Update_Button.Visible}
+                    .Close()
+                End With
+            End Sub)
 
         Assert.That(Shown, [Is].EqualTo({True, True, "Cataclysm", True, False, False, False, False}))
+    End Sub
+
+    <Test>
+    Public Sub Beenden_EndsTheRun_AndDisposesTheTrayIcon()
+        Dim Disposed As Boolean = False
+        Run(Sub()
+                AddHandler Forms.Main.NotifyIcon1.Disposed, Sub() Disposed = True
+                Forms.Main.BeendenToolStripMenuItem.PerformClick()
+            End Sub)
+
+        Assert.That(Disposed, [Is].True)
     End Sub
 
     <Test>
