@@ -60,13 +60,14 @@ Public Class Addons
         ' remembers the expected checksum; the work continues in DownloadFileCompleted.
         ' Button_Deinstall deletes the add-on folders and calls Check_Folder to flip the button.
         If PallyPower_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             ' DL_File is one fixed path shared by all add-ons, and each install writes over it.
             myWebClient.DownloadFileAsync(New Uri(PallyPower_DL), DL_File) 'Wir laden uns die Datei
             ' Set after DownloadFileAsync, not before. A click while another download is still
-            ' running makes the WebClient throw at the call above, so the running download keeps
-            ' its own checksum. DownloadFileCompleted is raised through the UI message loop, so it
-            ' cannot fire before this line has run.
+            ' running ends at Download_Running, so the running download keeps its own checksum.
+            ' DownloadFileCompleted is raised through the UI message loop, so it cannot fire
+            ' before this line has run.
             Orgin_MD5 = PallyPower_MD5
         ElseIf PallyPower_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Try
@@ -101,6 +102,7 @@ Public Class Addons
 #Region "Altoholic"
     Private Sub Altoholic_Install_Click(sender As Object, e As EventArgs) Handles Altoholic_Install.Click
         If Altoholic_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Altoholic_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Altoholic_MD5
@@ -110,24 +112,29 @@ Public Class Addons
             Dim myHead_Folder1 As String()
             Dim myFoundFolder1 As String
 
-            ' GetDirectories looks only at the top level of WoW_Addon_Pfad and returns only
-            ' folders that exist. No match means nothing is deleted, and the success balloon is
-            ' still shown.
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Altoholic*") 'Jetzt kommt die eingentliche Zuweisung.
-            For Each myFoundFolder In myHead_Folder 'Wir lesen aus der Collection die Ordner aus
-                ' There is no Try here. If a folder cannot be deleted, the exception leaves the
-                ' handler, later folders stay, and Check_Folder is not called.
-                Delete(myFoundFolder, True) 'Der Ordner wird gelöscht
-            Next myFoundFolder
+            Try
+                ' GetDirectories looks only at the top level of WoW_Addon_Pfad and returns only
+                ' folders that exist. No match means nothing is deleted, and the success balloon is
+                ' still shown.
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Altoholic*") 'Jetzt kommt die eingentliche Zuweisung.
+                For Each myFoundFolder In myHead_Folder 'Wir lesen aus der Collection die Ordner aus
+                    ' If a folder cannot be deleted, the Catch shows the error and later folders stay.
+                    Delete(myFoundFolder, True) 'Der Ordner wird gelöscht
+                Next myFoundFolder
 
-            ' Every folder whose name starts with DataStore is removed, whichever add-on it came
-            ' with.
-            myHead_Folder1 = GetDirectories(WoW_Addon_Pfad, "DataStore*") 'Jetzt kommt die eingentliche Zuweisung.
-            For Each myFoundFolder1 In myHead_Folder1 'Wir lesen aus der Collection die Ordner aus
-                Delete(myFoundFolder1, True) 'Der Ordner wird gelöscht
-            Next myFoundFolder1
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
-            ' Runs only after every matching folder was deleted without an exception.
+                ' Every folder whose name starts with DataStore is removed, whichever add-on it came
+                ' with.
+                myHead_Folder1 = GetDirectories(WoW_Addon_Pfad, "DataStore*") 'Jetzt kommt die eingentliche Zuweisung.
+                For Each myFoundFolder1 In myHead_Folder1 'Wir lesen aus der Collection die Ordner aus
+                    Delete(myFoundFolder1, True) 'Der Ordner wird gelöscht
+                Next myFoundFolder1
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
+            ' Runs after a success and after a caught error.
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         Else
             Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Unbekannter Fehler", ToolTipIcon.Error)
@@ -138,6 +145,7 @@ Public Class Addons
 #Region "Auctioneer"
     Private Sub Auctioneer_Install_Click(sender As Object, e As EventArgs) Handles Auctioneer_Install.Click
         If Auctioneer_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Auctioneer_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Auctioneer_MD5
@@ -149,9 +157,9 @@ Public Class Addons
                 Dim myHead_Folder1 As String() 'Array(Liste) der Ordner die am gleichem Ort sind welche wir suchen
                 Dim myFoundFolder1 As String  'Einzelordner des Arrays Myhead_Folder1. Also wird hier immer nur ein Ordner abgespeichert
 
-                ' Inside the Try, the first failed Delete skips all later ones. A missing !Swatter
-                ' folder therefore leaves every Auc-, Enchantrix and fixed-name folder in place.
-                Delete(WoW_Addon_Pfad & "\!Swatter", True)
+                ' Inside the Try, the first failed Delete skips all later ones. A missing fixed-name
+                ' folder is passed over.
+                If Exists(WoW_Addon_Pfad & "\!Swatter") Then Delete(WoW_Addon_Pfad & "\!Swatter", True)
                 ' Only names starting with "Auc-" match; a folder named Auctioneer would not.
                 myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Auc-*") 'Jetzt kommt die eingentliche Zuweisung.
                 For Each myFoundFolder In myHead_Folder 'Wir lesen aus der Collection die Ordner aus
@@ -162,12 +170,10 @@ Public Class Addons
                 For Each myFoundFolder1 In myHead_Folder1 'Wir lesen aus der Collection die Ordner aus
                     Delete(myFoundFolder1, True) 'Der Ordner wird gelöscht
                 Next myFoundFolder1
-                ' These four fixed names must exist; a missing one jumps to the Catch and skips
-                ' the names after it.
-                Delete(WoW_Addon_Pfad & "\BeanCounter", True)
-                Delete(WoW_Addon_Pfad & "\Informant", True)
-                Delete(WoW_Addon_Pfad & "\SlideBar", True)
-                Delete(WoW_Addon_Pfad & "\Stubby", True)
+                If Exists(WoW_Addon_Pfad & "\BeanCounter") Then Delete(WoW_Addon_Pfad & "\BeanCounter", True)
+                If Exists(WoW_Addon_Pfad & "\Informant") Then Delete(WoW_Addon_Pfad & "\Informant", True)
+                If Exists(WoW_Addon_Pfad & "\SlideBar") Then Delete(WoW_Addon_Pfad & "\SlideBar", True)
+                If Exists(WoW_Addon_Pfad & "\Stubby") Then Delete(WoW_Addon_Pfad & "\Stubby", True)
                 Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
             Catch ex As Exception
                 Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
@@ -183,6 +189,7 @@ Public Class Addons
 #Region "MobMap"
     Private Sub MobMap_Install_Click(sender As Object, e As EventArgs) Handles MobMap_Install.Click
         If MobMap_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(MobMap_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = MobMap_MD5
@@ -190,11 +197,17 @@ Public Class Addons
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
 
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "MobMap*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "MobMap*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -202,6 +215,7 @@ Public Class Addons
 #Region "ACP"
     Private Sub ACP_Install_Click(sender As Object, e As EventArgs) Handles ACP_Install.Click
         If ACP_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(ACP_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = ACP_MD5
@@ -227,6 +241,7 @@ Public Class Addons
 #Region "AckisRecipeList"
     Private Sub AckisRecipeList_Install_Click(sender As Object, e As EventArgs) Handles AckisRecipeList_Install.Click
         If AckisRecipeList_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(AckisRecipeList_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = AckisRecipeList_MD5
@@ -234,11 +249,17 @@ Public Class Addons
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
 
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "AckisRecipeList*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "AckisRecipeList*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -247,6 +268,7 @@ Public Class Addons
 #Region "DBM"
     Private Sub DBM_Install_Click(sender As Object, e As EventArgs) Handles DBM_Install.Click
         If DBM_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(DBM_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = DBM_MD5
@@ -254,12 +276,18 @@ Public Class Addons
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
 
-            ' Only folders with the hyphen right after DBM match.
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "DBM-*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                ' Only folders with the hyphen right after DBM match.
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "DBM-*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -267,18 +295,25 @@ Public Class Addons
 #Region "Silver_Dragon"
     Private Sub Silver_Dragon_Install_Click(sender As Object, e As EventArgs) Handles Silver_Dragon_Install.Click
         If Silver_Dragon_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Silver_Dragon_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Silver_Dragon_MD5
         ElseIf Silver_Dragon_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            ' The pattern has no underscore, unlike the control names.
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "SilverDragon*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                ' The pattern has no underscore, unlike the control names.
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "SilverDragon*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -289,6 +324,7 @@ Public Class Addons
 #Region "HealBot"
     Private Sub HealBot_Install_Click(sender As Object, e As EventArgs) Handles HealBot_Install.Click
         If HealBot_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(HealBot_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = HealBot_MD5
@@ -296,13 +332,19 @@ Public Class Addons
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
 
-            ' The wildcard stands in front, so only names ending in HealBot match. A name that
-            ' starts with HealBot and has a suffix does not.
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "*HealBot")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                ' The wildcard stands in front, so only names ending in HealBot match. A name that
+                ' starts with HealBot and has a suffix does not.
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "*HealBot")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -313,14 +355,15 @@ Public Class Addons
 #Region "GearScore"
     Private Sub GearScore_Install_Click(sender As Object, e As EventArgs) Handles GearScore_Install.Click
         If GearScore_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(GearScore_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = GearScore_MD5
         ElseIf GearScore_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Try
-                ' GearScore is deleted first. If it is missing, BonusScanner is not deleted.
-                Delete(WoW_Addon_Pfad & "\GearScore", True)
-                Delete(WoW_Addon_Pfad & "\BonusScanner", True)
+                ' A missing GearScore or BonusScanner is passed over.
+                If Exists(WoW_Addon_Pfad & "\GearScore") Then Delete(WoW_Addon_Pfad & "\GearScore", True)
+                If Exists(WoW_Addon_Pfad & "\BonusScanner") Then Delete(WoW_Addon_Pfad & "\BonusScanner", True)
                 Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
             Catch ex As Exception
                 Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
@@ -335,6 +378,7 @@ Public Class Addons
 #Region "RaidRoll"
     Private Sub RaidRoll_Install_Click(sender As Object, e As EventArgs) Handles RaidRoll_Install.Click
         If RaidRoll_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(RaidRoll_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = RaidRoll_MD5
@@ -342,11 +386,17 @@ Public Class Addons
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
 
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "RaidRoll*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "RaidRoll*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -357,6 +407,7 @@ Public Class Addons
 #Region "Grid"
     Private Sub Grid_Install_Click(sender As Object, e As EventArgs) Handles Grid_Install.Click
         If Grid_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Grid_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Grid_MD5
@@ -377,6 +428,7 @@ Public Class Addons
 #Region "Omen"
     Private Sub Omen_Install_Click(sender As Object, e As EventArgs) Handles Omen_Install.Click
         If Omen_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Omen_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Omen_MD5
@@ -399,6 +451,7 @@ Public Class Addons
 #Region "WIM"
     Private Sub WIM_Install_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WIM_Install.Click
         If WIM_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(WIM_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = WIM_MD5
@@ -418,6 +471,7 @@ Public Class Addons
 #Region "Postal"
     Private Sub Postal_Install_Click(sender As Object, e As EventArgs) Handles Postal_Install.Click
         If Postal_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Postal_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Postal_MD5
@@ -437,6 +491,7 @@ Public Class Addons
 #Region "Minimap"
     Private Sub Minimap_Install_Click(sender As Object, e As EventArgs) Handles Minimap_Install.Click
         If Minimap_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Minimap_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Minimap_MD5
@@ -444,11 +499,17 @@ Public Class Addons
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
 
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "MinimapButtonFrame*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "MinimapButtonFrame*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -457,18 +518,25 @@ Public Class Addons
 
     Private Sub Titan_Install_Click(sender As Object, e As EventArgs) Handles Titan_Install.Click
         If Titan_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Titan_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Titan_MD5
         ElseIf Titan_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            ' This also catches any other folder whose name begins with Titan.
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Titan*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                ' This also catches any other folder whose name begins with Titan.
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Titan*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -476,19 +544,26 @@ Public Class Addons
 #Region "Chatter"
     Private Sub Chatter_Install_Click(sender As Object, e As EventArgs) Handles Chatter_Install.Click
         If Chatter_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Chatter_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Chatter_MD5
         ElseIf Chatter_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            ' As with every prefix pattern here, any folder starting with these letters is
-            ' removed.
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Chatter*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                ' As with every prefix pattern here, any folder starting with these letters is
+                ' removed.
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Chatter*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -496,17 +571,24 @@ Public Class Addons
 #Region "AtlasLoot"
     Private Sub AtlasLoot_Install_Click(sender As Object, e As EventArgs) Handles AtlasLoot_Install.Click
         If AtlasLoot_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(AtlasLoot_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = AtlasLoot_MD5
         ElseIf AtlasLoot_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "AtlasLoot*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "AtlasLoot*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -517,17 +599,24 @@ Public Class Addons
 #Region "Bartender"
     Private Sub Bartender_Install_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bartender_Install.Click
         If Bartender_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Bartender_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Bartender_MD5
         ElseIf Bartender_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Bartender*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Bartender*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -535,17 +624,24 @@ Public Class Addons
 #Region "ClassTimer"
     Private Sub ClassTimer_Install_Click(sender As Object, e As EventArgs) Handles ClassTimer_Install.Click
         If ClassTimer_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(ClassTimer_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = ClassTimer_MD5
         ElseIf ClassTimer_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "ClassTimer*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "ClassTimer*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -558,6 +654,7 @@ Public Class Addons
             ' A YesNo box returns only Yes or No.
             Dim myanswer As MsgBoxResult = MsgBox("Sind sie auch VIP?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
             If myanswer = MsgBoxResult.Yes Then
+                If Download_Running() Then Exit Sub
                 Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
                 myWebClient.DownloadFileAsync(New Uri(VIPTeleport_DL), DL_File) 'Wir laden uns die Datei
                 Orgin_MD5 = VIPTeleport_MD5
@@ -580,11 +677,17 @@ Public Class Addons
         ElseIf VIPTeleport_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "VIPTeleport*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "VIPTeleport*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -592,17 +695,24 @@ Public Class Addons
 #Region "Recount"
     Private Sub Recount_Install_Click(sender As Object, e As EventArgs) Handles Recount_Install.Click
         If Recount_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Recount_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Recount_MD5
         ElseIf Recount_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Recount*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Recount*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -610,17 +720,24 @@ Public Class Addons
 #Region "Bagnon"
     Private Sub Bagnon_Install_Click(sender As Object, e As EventArgs) Handles Bagnon_Install.Click
         If Bagnon_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Bagnon_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Bagnon_MD5
         ElseIf Bagnon_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Bagnon*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Bagnon*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -628,17 +745,24 @@ Public Class Addons
 #Region "Quartz"
     Private Sub Quartz_Install_Click(sender As Object, e As EventArgs) Handles Quartz_Install.Click
         If Quartz_Install.Text = Button_Install Then 'Wenn der Button "Installieren" ist dann ist ein Download fällig
+            If Download_Running() Then Exit Sub
             Me.Text = "Download wird gestartet..." 'Ändert die Form beschriftung(WICHTIG ist am ende das sie wider Addons heißt)
             myWebClient.DownloadFileAsync(New Uri(Quartz_DL), DL_File) 'Wir laden uns die Datei
             Orgin_MD5 = Quartz_MD5
         ElseIf Quartz_Install.Text = Button_Deinstall Then 'Wenn der Button "Deinstallieren" ist dann müssen wir es löschen
             Dim myHead_Folder As String()
             Dim myFoundFolder As String
-            myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Quartz*")
-            For Each myFoundFolder In myHead_Folder
-                Delete(myFoundFolder, True)
-            Next myFoundFolder
-            Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Try
+                myHead_Folder = GetDirectories(WoW_Addon_Pfad, "Quartz*")
+                For Each myFoundFolder In myHead_Folder
+                    Delete(myFoundFolder, True)
+                Next myFoundFolder
+                Main.NotifyIcon1.ShowBalloonTip(50000, "WoW Launcher", "Deinstallation Abgeschlossen", ToolTipIcon.Info)
+            Catch ex As Exception
+                Main.NotifyIcon1.BalloonTipText = "Fehler beim Löschen" & vbCrLf & "Fehler: " & ex.Message
+                Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+                Main.NotifyIcon1.ShowBalloonTip(100000)
+            End Try
             Check_Folder() 'Überprüft alle Ordner und stellt die Variablen für die Buttons um.
         End If
     End Sub
@@ -646,6 +770,13 @@ Public Class Addons
 #End Region
 
 #Region "Downloader"
+    ''' <summary>
+    ''' True while myWebClient still loads an add-on, which it does one at a time; the click waits for it.
+    ''' </summary>
+    Private Function Download_Running() As Boolean
+        If myWebClient.IsBusy Then Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Es läuft noch ein Download", ToolTipIcon.Info)
+        Return myWebClient.IsBusy
+    End Function
     ''' <summary>
     ''' Runs when ClassUnzip reports the end of unpacking. Check_Folder comes first, so the buttons
     ''' show the new state even if deleting the archive throws.
@@ -707,9 +838,14 @@ Public Class Addons
     Private Sub DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles myWebClient.DownloadFileCompleted
         myWebClient.Dispose()
         Me.Text = "Addons" 'Form beschriftung ändern
-        ' The event arguments are not read, so an error or a cancel also leads into Do_Unzip.
-        ' There the checksum alone decides whether anything is unpacked.
-        Do_Unzip()
+        ' After a failed download the error is shown; otherwise the checksum decides in Do_Unzip.
+        If e.Error Is Nothing Then
+            Do_Unzip()
+        Else
+            Main.NotifyIcon1.BalloonTipText = "Fehler beim Download" & vbCrLf & "Fehler: " & e.Error.Message
+            Main.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
+            Main.NotifyIcon1.ShowBalloonTip(100000)
+        End If
     End Sub
 #End Region
 

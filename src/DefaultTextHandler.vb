@@ -7,9 +7,9 @@ Public Class DefaultTextHandler
     ''' </summary>
     Public Shared Sub Add(ByVal tb As TextBox, ByVal DefaultText As String)
 
-        ' Keyed by Name: a second box with an already registered Name is ignored, so handlers are
-        ' never attached twice.
-        If lTb.ContainsKey(tb.Name) Then Exit Sub
+        ' Keyed by Name: a box registered under the same Name is removed first, so handlers are
+        ' never attached twice and the newest box gets the hint.
+        If lTb.ContainsKey(tb.Name) Then Remove(lTb.Item(tb.Name).Item1)
 
         lTb.Add(tb.Name, New Tuple(Of TextBox, String)(tb, DefaultText))
 

@@ -179,6 +179,19 @@ Public Class Einstellung
                         Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Keine Realm eingetragen ""Auch Leerzeichen sind keine Realm""", ToolTipIcon.Error)
                     End If
                 End If
+            ElseIf Patch_Ver = "Cataclysm" Then
+                If Realm_Items.Contains(TextBox2.Text) Then
+                    Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Der Server ist schon gespeichert", ToolTipIcon.Error)
+                Else
+                    If Len(Trim(TextBox2.Text)) <> 0 Then
+                        Realm_Items.Add(TextBox2.Text)
+                        My.Settings.Cata_Realmlist.AddRange(Realm_Items.ToArray)
+                        My.Settings.Save()
+                        Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Der Server wurde gespeichert", ToolTipIcon.Info)
+                    Else
+                        Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Keine Realm eingetragen ""Auch Leerzeichen sind keine Realm""", ToolTipIcon.Error)
+                    End If
+                End If
             End If
         End If
     End Sub

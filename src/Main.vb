@@ -59,7 +59,7 @@ Public Class Main
             NotifyIcon1.ShowBalloonTip(100000)
         End Try
 
-        If Updatever > Updater_Version Then
+        If New Version(Updatever) > New Version(Updater_Version) Then
             DL_File = InstallPath + ("\Updater.exe.new")
             myWebClient.DownloadFileAsync(New Uri(Updater_DL_URL), DL_File)
             Temp_Var = Updatever
@@ -81,7 +81,7 @@ Public Class Main
             sVersion = lVersion
         End Try
 
-        If sVersion > lVersion Then
+        If New Version(sVersion) > New Version(lVersion) Then
             Update_Button.Enabled = True
             Update_Button.Text = "Update verfügbar"
         Else
@@ -223,6 +223,12 @@ Public Class Main
     End Sub
     Private Sub DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles myWebClient.DownloadFileCompleted
         myWebClient.Dispose()
+        If e.Error IsNot Nothing Then
+            NotifyIcon1.BalloonTipText = ("Fehler beim Download" & vbNewLine & "Fehler: " & e.Error.Message)
+            NotifyIcon1.BalloonTipIcon = System.Windows.Forms.ToolTipIcon.Error
+            NotifyIcon1.ShowBalloonTip(100000)
+            Exit Sub
+        End If
         Dim DataneuerLZ As String = InstallPath + "\Updater.exe.new"
         Dim DataneuerLZNeu As String = InstallPath + "\Updater.exe"
         Try

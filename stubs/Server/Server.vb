@@ -18,7 +18,11 @@ Module Server
                 Dim Request As String() = Split(Reader.ReadLine(), " ")
                 Do Until String.IsNullOrEmpty(Reader.ReadLine())
                 Loop
-                If Request.Length > 1 Then Answer(Stream, New Uri(New Uri("http://localhost/"), Request(1)), Args(1))
+                ' A client that leaves during the answer, as the launcher does when it ends mid-download, ends only its own request.
+                Try
+                    If Request.Length > 1 Then Answer(Stream, New Uri(New Uri("http://localhost/"), Request(1)), Args(1))
+                Catch ex As IOException
+                End Try
             End Using
         Loop
     End Sub

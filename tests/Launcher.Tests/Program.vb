@@ -41,6 +41,7 @@ Public Class Program
     <OneTimeTearDown>
     Public Sub Finish()
         Server.Kill()
+        Process.Start("chattr", "-R -i """ & Folder & """").WaitForExit()
         Directory.Delete(Folder, True)
     End Sub
 

@@ -35,7 +35,7 @@ Public Class ServerTests
         File.Copy(Stub("WotLK", "Wow.exe"), Path.Combine(Folder, "Updater.exe"), True)
         Directory.CreateDirectory(Path.Combine(Folder, "Data"))
         File.WriteAllText(Path.Combine(Folder, "Data", "realmlist.wtf"), "Updater gestartet")
-        Serve("Keybinder/LauncherVB/Version.txt", "2.0.5.0")
+        Serve("Keybinder/LauncherVB/Version.txt", "2.0.4.10")
         Start()
 
         With Forms.Main
@@ -50,12 +50,18 @@ Public Class ServerTests
     Public Sub ANewerUpdater_IsDownloaded_InPlaceOfTheOld_AndItsVersionStored()
         Dim Folder As String = Install()
         File.WriteAllText(Path.Combine(Folder, "Updater.exe"), "alt")
-        Serve("Keybinder/LauncherVB/UVersion.txt", "1.0.0.1")
+        RegWrite(Save_Pfad & "\Updater_Version", "1.0.0.9")
+        Serve("Keybinder/LauncherVB/UVersion.txt", "1.0.0.10")
+        Restart()
+        Forms.Main.Show()
+        Pump(Function() Application.OpenForms.Cast(Of Form).Any(Function(Open) Open.Text.StartsWith("Fehler beim Download")))
+        Assert.That(File.ReadAllText(Path.Combine(Folder, "Updater.exe")), [Is].EqualTo("alt"))
+        Assert.That(RegRead(Save_Pfad & "\Updater_Version"), [Is].EqualTo("1.0.0.9"))
+
         Serve("Keybinder/LauncherVB/Updater.exe", "neu")
         Start()
-
-        Pump(Function() RegRead(Save_Pfad & "\Updater_Version") = "1.0.0.1")
-        Assert.That(RegRead(Save_Pfad & "\Updater_Version"), [Is].EqualTo("1.0.0.1"))
+        Pump(Function() RegRead(Save_Pfad & "\Updater_Version") = "1.0.0.10")
+        Assert.That(RegRead(Save_Pfad & "\Updater_Version"), [Is].EqualTo("1.0.0.10"))
         Assert.That(File.ReadAllText(Path.Combine(Folder, "Updater.exe")), [Is].EqualTo("neu"))
         Assert.That(File.Exists(Path.Combine(Folder, "Updater.exe.new")), [Is].False)
     End Sub
@@ -80,6 +86,8 @@ Public Class ServerTests
 
             PallyPower_MD5 = MD5FileHash(Path.Combine(Program.Served, "Keybinder/LauncherVB/addons/PallyPower-v3.2.20.zip"))
             .PallyPower_Install.PerformClick()
+            .PallyPower_Install.PerformClick()
+            Assert.That(Balloon(), [Is].EqualTo("Es läuft noch ein Download"))
             Pump(Function() .PallyPower_Install.Text = Button_Deinstall)
             Assert.That(Progress, Has.Some.Match("^[0-9.,]+ KB von [0-9.,]+ KB geladen$").And.Some.EqualTo("100 %"))
             Assert.That(Balloon(), [Is].EqualTo("Installation Abgeschlossen"))
@@ -92,22 +100,30 @@ Public Class ServerTests
     End Sub
 
     <Test>
-    Public Sub Deinstall_DeletesTheAddonsFolders_AndReportsAMissingFixedOne()
+    Public Sub Deinstall_DeletesTheAddonsFolders_AndReportsOneInUse()
         Dim Folder As String = AddOns()
         For Each Name As String In {"Altoholic", "Altoholic_Summary", "DataStore_Mails", "GearScore", "Other"}
             Directory.CreateDirectory(Path.Combine(Folder, Name))
         Next
+        Dim InUse As String = Path.Combine(Folder, "Altoholic", "Altoholic.lua")
+        File.WriteAllText(InUse, "")
+        Process.Start("chattr", "+i """ & InUse & """").WaitForExit()
         Start()
         Forms.Main.Button_Addon.PerformClick()
 
         With Forms.Addons
+            .Altoholic_Install.PerformClick()
+            StringAssert.StartsWith("Fehler beim Löschen" & vbCrLf & "Fehler: ", Balloon())
+            Assert.That(.Altoholic_Install.Text, [Is].EqualTo(Button_Deinstall))
+
+            Process.Start("chattr", "-i """ & InUse & """").WaitForExit()
             .Altoholic_Install.PerformClick()
             Assert.That(Balloon(), [Is].EqualTo("Deinstallation Abgeschlossen"))
             Assert.That(.Altoholic_Install.Text, [Is].EqualTo(Button_Install))
             Assert.That(.Altoholic_Installed.Checked, [Is].False)
 
             .GearScore_Install.PerformClick()
-            StringAssert.StartsWith("Fehler beim Löschen" & vbCrLf & "Fehler: ", Balloon())
+            Assert.That(Balloon(), [Is].EqualTo("Deinstallation Abgeschlossen"))
             Assert.That(.GearScore_Install.Text, [Is].EqualTo(Button_Install))
         End With
         Assert.That(Directory.GetDirectories(Folder).Select(AddressOf Path.GetFileName), [Is].EqualTo({"Other"}))

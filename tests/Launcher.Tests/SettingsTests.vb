@@ -75,6 +75,29 @@ Public Class SettingsTests
     End Sub
 
     <Test>
+    Public Sub InCataclysm_AnAddedRealm_IsSaved_AndTheGameStartsWithIt()
+        Dim Cata As String = Game("Cataclysm")
+        RegWrite(Cata_Save_Pfad & "\Full_Pfad", Cata)
+        Settings.GameVer_Index = 2
+        Start()
+
+        Forms.Main.Button_Setting.PerformClick()
+        With Forms.Einstellung
+            .TextBox2.Text = "logon.cata.example"
+            .Realm_Add.PerformClick()
+            Assert.That(Balloon(), [Is].EqualTo("Der Server wurde gespeichert"))
+            .Realm_Combo.SelectedIndex = 0
+            .Save_Button.PerformClick()
+        End With
+        Assert.That(Printed(AddressOf Forms.Main.Button_WoWRun.PerformClick), [Is].EqualTo("set realmlist logon.cata.example"))
+        Assert.That(RegRead(Save_Pfad & "\Realm_Data"), [Is].EqualTo(Reg_Error))
+
+        Start()
+        Forms.Main.Button_Setting.PerformClick()
+        Assert.That(Forms.Einstellung.Realm_Combo.Text, [Is].EqualTo("logon.cata.example"))
+    End Sub
+
+    <Test>
     Public Sub Ts3Add_TakesANewServer_AndRefusesARepeatAndBlanks()
         Start()
         Forms.Main.Button_Setting.PerformClick()
