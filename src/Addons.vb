@@ -8,7 +8,7 @@ Public Class Addons
     ''' <summary>
     ''' Brings the start window back however this window is closed.
     ''' </summary>
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Addons_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         Main.Show() 'Zeigt das Startfenster wieder an
 

@@ -5,7 +5,7 @@ Public Class Einstellung
     ''' Closing by the Save button or by the window's close box both end here, so CheckList runs and
     ''' Main is shown again on either path.
     ''' </summary>
-    Private Sub Form1_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Einstellung_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The next window's TextBox2 gets the hint and its handlers again.
         DefaultTextHandler.Remove(TextBox2)
         CheckList()
@@ -14,7 +14,7 @@ Public Class Einstellung
 #End Region
 
 #Region "Set Elements"
-    Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub Einstellung_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         ' Main_Load leaves Auto_Cache as "True" or "False".
         CheckBox_Cache.Checked = Auto_Cache
         ' Patch_Ver picks which settings list fills the realm box and which path variable is
@@ -115,7 +115,7 @@ Public Class Einstellung
             Auto_Cache = CStr(CheckBox_Cache.Checked)
             Call RegWrite(Save_Pfad + "\Cache", Auto_Cache, "REG_SZ")
 
-            ' The index is -1 when the box text matches no item. Form1_Load accepts -1 when it
+            ' The index is -1 when the box text matches no item. Einstellung_Load accepts -1 when it
             ' restores it.
             My.Settings.Combo_Index = Realm_Combo.SelectedIndex.ToString
             My.Settings.Ts3_Index = TS3_Combo.SelectedIndex.ToString
@@ -158,7 +158,7 @@ Public Class Einstellung
                     If Len(Trim(TextBox2.Text)) <> 0 Then
                         Realm_Items.Add(TextBox2.Text)
                         ' AddRange appends all of Realm_Items, not only the new entry. The
-                        ' Contains check in Form1_Load keeps the repeats out of the box.
+                        ' Contains check in Einstellung_Load keeps the repeats out of the box.
                         My.Settings.Realmlist.AddRange(Realm_Items.ToArray)
                         My.Settings.Save()
                         Main.NotifyIcon1.ShowBalloonTip(100000, "WoW Launcher", "Der Server wurde gespeichert", ToolTipIcon.Info)
