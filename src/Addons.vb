@@ -786,8 +786,7 @@ Public Class Addons
         ' File.Delete does not throw when the file is already gone. It throws only when the file
         ' is in use or access is denied.
         File.Delete(DL_File) 'Löscht die Datei welche den Download enthält wir nicht mehr brauchen
-        ' Visual Basic converts the string "0" to Integer at run time.
-        ProgressBar1.Value = "0" 'Fortschrittsbalken wird wieder auf 0 gestellt
+        ProgressBar1.Value = 0 'Fortschrittsbalken wird wieder auf 0 gestellt
         Label1.Text = "" 'Dateiname im Label wird entfernt
     End Sub
     Private Sub Do_Unzip()

@@ -117,8 +117,8 @@ Public Class Einstellung
 
             ' The index is -1 when the box text matches no item. Einstellung_Load accepts -1 when it
             ' restores it.
-            My.Settings.Combo_Index = Realm_Combo.SelectedIndex.ToString
-            My.Settings.Ts3_Index = TS3_Combo.SelectedIndex.ToString
+            My.Settings.Combo_Index = Realm_Combo.SelectedIndex
+            My.Settings.Ts3_Index = TS3_Combo.SelectedIndex
         ElseIf Patch_Ver = "TBC" Then
             Call RegWrite(TBC_Save_Pfad + "\Pfad", "Test", "REG_SZ")
         ElseIf Patch_Ver = "Cataclysm" Then
@@ -135,8 +135,8 @@ Public Class Einstellung
             Call RegWrite(Cata_Save_Pfad + "\Pfad", Cata_Pfad, "REG_SZ")
             Call RegWrite(Cata_Save_Pfad + "\Addon", Cata_Addon_Pfad, "REG_SZ")
 
-            My.Settings.Cata_Realmlist_Count = Realm_Combo.SelectedIndex.ToString
-            My.Settings.Ts3_Index = TS3_Combo.SelectedIndex.ToString
+            My.Settings.Cata_Realmlist_Count = Realm_Combo.SelectedIndex
+            My.Settings.Ts3_Index = TS3_Combo.SelectedIndex
         End If
         ' Settings are saved before Close, because Close raises FormClosed and Main is shown
         ' again.

@@ -211,7 +211,7 @@ Public Class Main
             NotifyIcon1.BalloonTipIcon = System.Windows.Forms.ToolTipIcon.Error
             NotifyIcon1.ShowBalloonTip(100000)
         End Try
-        My.Settings.Ts3_Index = TS3_Combo2.SelectedIndex.ToString
+        My.Settings.Ts3_Index = TS3_Combo2.SelectedIndex
         My.Settings.Save()
     End Sub
 
@@ -264,8 +264,7 @@ Public Class Main
     Sub NotifyIcon1_BalloonTipClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon1.BalloonTipClicked
         Dim Errored As Boolean = False
         If NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error Then
-            Dim data = NotifyIcon1.BalloonTipText.ToString
-            My.Computer.Clipboard.SetText(data)
+            My.Computer.Clipboard.SetText(NotifyIcon1.BalloonTipText)
             Errored = True
         End If
         NotifyIcon1.Visible = False

@@ -136,7 +136,6 @@ Err_Handler:
         Dim bytHash() As Byte 'Will hold the file hash 
         Dim md5Prov As New MD5CryptoServiceProvider 'Create the provider 
         Dim strReturnString As String : strReturnString = "" 'Will hold the string result of byteHash 
-        Dim h As String : h = ""
 
         fs = New FileStream(sFile, FileMode.Open, FileAccess.Read, FileShare.Read, 8192) 'Open the incoming file 
         md5Prov.ComputeHash(fs)
