@@ -19,10 +19,10 @@ Public Class Main
         If Install_ID = "" Then Install_ID = "Not Found"
         Dim responseString As String
         If Install_ID = "Not Found" Then
-            Dim Max As String = "9999"
-            Dim Min As String = "1"
+            Dim Max As Integer = 9999
+            Dim Min As Integer = 1
             Dim Number As String
-            Number = CInt(Int(((Max - Min) + 1) * Rnd())) + CDbl(Min) & Now
+            Number = CInt(Int(((Max - Min) + 1) * Rnd())) + Min & Now
             Install_ID = MD5StringHash(Number)
             Try
                 responseString = Client.DownloadString("http://launcher.example/launcher.php?ID=" & Install_ID & "&addon=" & Check_Folder())

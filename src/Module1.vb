@@ -178,7 +178,7 @@ Err_Handler:
     End Function
 
     Function Check_Folder()
-        Dim Installed As String = 0
+        Dim Installed As Integer = 0
 
         'Pally
         If IO.Directory.Exists(WoW_Addon_Pfad & "\PallyPower") Then
@@ -649,7 +649,7 @@ Err_Handler:
     End Sub
 
     Public Function ChooseFolder()
-        Dim Temp_Bool As String
+        Dim Temp_Bool As Boolean
         Dim Info
         Dim Temp_Var As String = ""
         Temp_Bool = False
