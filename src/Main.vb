@@ -12,13 +12,13 @@ Public Class Main
         NotifyIcon1.BalloonTipTitle = "WoW Launcher"
         NotifyIcon1.ContextMenuStrip = ContextMenuStrip1
 
-        If Updater_Version = "Not Found" Then
+        If Updater_Version = Reg_Error Then
             Updater_Version = "1.0.0.0"
         End If
 
-        If Install_ID = "" Then Install_ID = "Not Found"
+        If Install_ID = "" Then Install_ID = Reg_Error
         Dim responseString As String
-        If Install_ID = "Not Found" Then
+        If Install_ID = Reg_Error Then
             Dim Max As Integer = 9999
             Dim Min As Integer = 1
             Dim Number As String
@@ -97,7 +97,7 @@ Public Class Main
         TS3_Combo2.DataSource = TS3_Items
 
         TS3_Combo2.SelectedIndex = My.Settings.Ts3_Index
-        If Auto_Cache = "Not Found" Then
+        If Auto_Cache = Reg_Error Then
             Auto_Cache = CStr(False)
             Einstellung.CheckBox_Cache.Checked = False
         End If

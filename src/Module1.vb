@@ -544,7 +544,7 @@ Err_Handler:
 
     Public Sub WotLK_Checklist()
 
-        If WoW_Full_Pfad = "Not Found" Then
+        If WoW_Full_Pfad = Reg_Error Then
             WoW_Set_Pfad = RegRead("HKLM\SOFTWARE\Blizzard Entertainment\World of Warcraft\GamePath")
             If WoW_Set_Pfad.Contains("Launcher.exe") Then
                 WoW_Set_Pfad = Path.GetDirectoryName(WoW_Set_Pfad)
@@ -589,7 +589,7 @@ Err_Handler:
     End Sub
 
     Public Sub Cata_Checklist()
-        If Cata_Full_Pfad = "Not Found" Then
+        If Cata_Full_Pfad = Reg_Error Then
             Cata_Set_Pfad = RegRead("HKLM\SOFTWARE\Blizzard Entertainment\World of Warcraft\GamePath")
             If Cata_Set_Pfad.Contains("Launcher.exe") Then
                 Cata_Set_Pfad = Path.GetDirectoryName(Cata_Set_Pfad)
