@@ -229,11 +229,11 @@ Public Class Main
             NotifyIcon1.ShowBalloonTip(100000)
             Exit Sub
         End If
-        Dim DataneuerLZ As String = InstallPath + "\Updater.exe.new"
-        Dim DataneuerLZNeu As String = InstallPath + "\Updater.exe"
+        Dim New_Updater_Path As String = InstallPath + "\Updater.exe.new"
+        Dim Updater_Path As String = InstallPath + "\Updater.exe"
         Try
-            File.Delete(InstallPath + "\Updater.exe")
-            File.Move(DataneuerLZ, DataneuerLZNeu) ' Umbenennen
+            File.Delete(Updater_Path)
+            File.Move(New_Updater_Path, Updater_Path) ' Umbenennen
             RegWrite(Save_Pfad + "\Updater_Version", Temp_Var, "REG_SZ")
             Temp_Var = ""
         Catch ex As Exception
